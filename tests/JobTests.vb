@@ -114,7 +114,6 @@ Public Class JobTests
     <Fact>
     Public Sub ComplaintIsRegisteredWithUrgentYesOrNo()
         Assert.Equal({"insert into Complaints(ComplaintID, ComplaintType, Category, Urgent, Description) values( @ComplaintID, @ComplaintType, @Category, @Urgent, @Description)", "Your Complaint is Registered"}, Complaint("R1", "Water", True))
-        Forms.usercd.Dispose()
         Complaint("R2", "Power", False)
         Assert.Equal({"R1|Water|Plumbing|Yes|Leak in R1", "R2|Power|Plumbing|No|Leak in R2"}, Query("select * from Complaints where ComplaintID in (@p0, @p1) order by ComplaintID", "R1", "R2"))
     End Sub
