@@ -131,8 +131,9 @@ Module Program
                         If rows.IsDBNull(i) Then
                             w.Write(UShort.MaxValue)
                         Else
-                            w.Write(CUShort(rows.GetString(i).Length * 2))
-                            w.Write(rows.GetString(i).ToCharArray())
+                            Dim value = rows.GetString(i)
+                            w.Write(CUShort(value.Length * 2))
+                            w.Write(value.ToCharArray())
                         End If
                     Next
                     count += 1
