@@ -8,7 +8,7 @@ Public Class usercd
         ' open.
         If Conn.State = ConnectionState.Open Then : Conn.Close() : End If
         Conn.Open()
-        If ComboBox1.Text = "" Or ComboBox2.Text = "" Or RichTextBox1.Text = "" Then
+        If TextBox1.Text = "" Or ComboBox1.Text = "" Or ComboBox2.Text = "" Or RichTextBox1.Text = "" Then
             MsgBox("Please Enter All Details")
         Else
             ' A complaint ID that already exists in Complaints is rejected before any insert.

@@ -122,6 +122,8 @@ Public Class JobTests
     Public Sub ComplaintWithAnEmptyFieldIsRefused()
         Assert.Equal({"Please Enter All Details"}, Complaint("E1", "", True))
         Assert.Empty(Query("select * from Complaints where ComplaintID = @p0", "E1"))
+        Assert.Equal({"Please Enter All Details"}, Complaint("", "Water", True))
+        Assert.Empty(Query("select * from Complaints where ComplaintID = @p0", ""))
     End Sub
 
     <Fact>
