@@ -10,7 +10,7 @@ Public Class userfinancials
     Private Sub userfinancials_Load(sender As Object, e As EventArgs) Handles Me.Load
         If Conn.State = ConnectionState.Open Then : Conn.Close() : End If
         Conn.Open()
-        Dim cmd As New sqlclient.sqlcommand("Select Maintenance , Electricity from AdminMaintenance where UserID = @UserID  ", conn)
+        Dim cmd As New SqlClient.SqlCommand("Select Maintenance , Electricity from AdminMaintenance where UserID = @UserID  ", Conn)
         cmd.Parameters.AddWithValue("@UserID", If(CStr(id), ""))
         Dim rdr As SqlClient.SqlDataReader
         rdr = cmd.ExecuteReader
@@ -18,13 +18,13 @@ Public Class userfinancials
         If rdr.HasRows Then
             rdr.Read()
             MaintenanceLabel.Text = rdr(0).ToString
-            electricitylabel.Text = rdr(1).ToString
+            ElectricityLabel.Text = rdr(1).ToString
         Else
             Label1.Text = "Maintenance  Charges is not yet Generated"
             MaintenanceLabel.Visible = False
-            electricitylabel.Visible = False
-            paybutton.Visible = False
-            backbutton.Visible = True
+            ElectricityLabel.Visible = False
+            PayButton.Visible = False
+            BackButton.Visible = True
 
         End If
 
@@ -34,8 +34,8 @@ Public Class userfinancials
     Private Sub PayButton_Click(sender As Object, e As EventArgs) Handles PayButton.Click
         ' Load runs once per form instance, so the amounts are not re-read when this form is shown
         ' again.
-        Me.hide
-        Paymentportal.show
+        Me.Hide()
+        Paymentportal.Show()
     End Sub
 
     Private Sub MaintenanceLabel_Click(sender As Object, e As EventArgs) Handles MaintenanceLabel.Click
