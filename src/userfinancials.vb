@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 Public Class userfinancials
 
     Private Sub BackButton_Click(sender As Object, e As EventArgs) Handles BackButton.Click
@@ -11,7 +9,7 @@ Public Class userfinancials
         If Conn.State = ConnectionState.Open Then : Conn.Close() : End If
         Conn.Open()
         Dim cmd As New SqlClient.SqlCommand("Select Maintenance , Electricity from AdminMaintenance where UserID = @UserID  ", Conn)
-        cmd.Parameters.AddWithValue("@UserID", If(CStr(id), ""))
+        cmd.Parameters.AddWithValue("@UserID", If(id, ""))
         Dim rdr As SqlClient.SqlDataReader
         rdr = cmd.ExecuteReader
         ' Only the first matching row is shown; with none, only Back stays visible.
